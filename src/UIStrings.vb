@@ -1,7 +1,7 @@
 Option Compare Text
 
 Imports Mellaria.SAF.ServFunctions
-Module UIStrings
+Public Module UIStrings
 
     Public Enum safStrings
         str_First = 0
@@ -29,6 +29,7 @@ Module UIStrings
         Map_Str(safStrings.msg_OverwriteFile, "File already exists. Overwrite?", "Selline fail on juba olemas, kas kirjutada üle?")
 
         Map_Str(safStrings.msg_FolderNotFound, "TSD persons folder not found", "TSD isikute andmete kaust on vale")
+        Map_Str(safStrings.str_ExpDataError, "Data export error", "Andmete ekspordi viga")
         Map_Str(safStrings.str_ErrXML, "Invalid XML structure", "Vigane XMLi struktuur")
     End Sub
 
