@@ -20,8 +20,7 @@ Public Module UIStrings
     Dim strArray(,) As String
 
     Public Sub LoadSAFStrings()
-        ' The first bound 7 covers every safStrings value up to str_Last.
-        ReDim strArray(7, 5)
+        ReDim strArray(safStrings.str_Last, 5)
 
         Map_Str(safStrings.strTSDFileMask, "TSD File (*%s.xml)|*%s.xml", "TSD aruanne (*%s.xml)|*%s.xml")
 
